@@ -44,7 +44,7 @@ Partial Public Class frmAddContextMenu
     ''' reference. Setting it from one instance changes what all the others see.
     ''' </summary>
     Public Shared ObjfrmMain As frmMain
-    Private _contextMenuModel As AppSettings.ShellSetup.ShellRegistration
+    Private _contextMenuModel As New AppSettings.ShellSetup.ShellRegistration
     Private _checkEventsEnabled As Boolean
     ''' <summary>
     ''' A Const is fixed when the program is built and cannot change at run time. Changing it means

@@ -51,7 +51,7 @@ Public Class frmOpenWithList
                             End If
                         End If '读取rkRoot的子项的command子项
                         ' Rows with no program path, or with no icon, are left out of the list.
-                        reglist(3) = W7MPCL.ParseFilePath.GetFileImagePathFromCommandLine(rkShell.GetValue("", "")) '读取ImageFilePath
+                        reglist(3) = W7MPCL.ParseFilePath.GetFileImagePathFromCommandLine(rkShell.OpenSubKey("command").GetValue("", "")) '读取ImageFilePath
                         dispname = FileVersionInfo.GetVersionInfo(reglist(3)).FileDescription '得到文件详细描述或说明
                         ' Falls back to the file name when the program has no description.
                         If dispname = "" Then dispname = FileVersionInfo.GetVersionInfo(reglist(3)).FileName

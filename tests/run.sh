@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Builds the program, its stand-ins and the tests, then runs the tests under Mono in Xvfb,
+# with Mono's registry (HOME for HKEY_CURRENT_USER, MONO_REGISTRY_PATH for the rest) in a
+# scratch folder.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build tests/App.Tests/App.Tests.vbproj -nologo -v q
+runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+scratch=$(mktemp -d)
+mkdir -p "$scratch/home" "$scratch/registry"
+HOME="$scratch/home" MONO_REGISTRY_PATH="$scratch/registry" MONO_IOMAP=all \
+  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/App.Tests/bin/Debug/net48/App.Tests.dll -noshadow -parallel none
