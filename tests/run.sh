@@ -5,8 +5,11 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/App.Tests/App.Tests.vbproj -nologo -v q
-runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# The runner sits beside the tests, so that Application.StartupPath is the folder that holds
+# the program and its External_Modules, as it is when the program runs.
+bin=tests/App.Tests/bin/Debug/net48
+cp "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/* "$bin"
 scratch=$(mktemp -d)
 mkdir -p "$scratch/home" "$scratch/registry"
 HOME="$scratch/home" MONO_REGISTRY_PATH="$scratch/registry" MONO_IOMAP=all \
-  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/App.Tests/bin/Debug/net48/App.Tests.dll -noshadow -parallel none
+  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$bin/xunit.console.exe" "$bin/App.Tests.dll" -noshadow -parallel none -appdomains denied

@@ -28,12 +28,16 @@ Module ShellSetup
             New String() {"lvgProgram", "命令提示符", "cmd.exe", "%SystemRoot%\System32\cmd.exe", "0", "CommandGroup.CommandPrompt"},
             New String() {"lvgLink", "百度", "iexplore.exe https://www.baidu.com", "%ProgramFiles%\Internet Explorer\iexplore.exe", "0", "CommandGroup.Baidu"},
             New String() {"lvgLink", "必应", "iexplore.exe http://www.bing.com", "%ProgramFiles%\Internet Explorer\iexplore.exe", "0", "CommandGroup.Bing"},
+            New String() {"lvgLink", "GitHub", "iexplore.exe https://github.com", "%ProgramFiles%\Internet Explorer\iexplore.exe", "0", "CommandGroup.GitHub"},
+            New String() {"lvgLink", "雅虎", "iexplore.exe http://www.yahoo.com", "%ProgramFiles%\Internet Explorer\iexplore.exe", "0", "CommandGroup.Yahoo"},
             New String() {"lvgNormalStart", "控制面板", "control.exe", "%SystemRoot%\System32\control.exe", "0", "CommandGroup.ControlPanel"},
             New String() {"lvgNormalStart", "设备管理器", "mmc.exe devmgmt.msc", "%SystemRoot%\System32\devmgr.dll", "0", "CommandGroup.DeviceManager"},
             New String() {"lvgNormalStart", "服务", "mmc.exe services.msc", "%SystemRoot%\System32\filemgmt.dll", "0", "CommandGroup.Services"},
+            New String() {"lvgNormalStart", "任务管理器", "taskmgr.exe", "%SystemRoot%\System32\taskmgr.exe", "0", "CommandGroup.TaskManager"},
             New String() {"lvgAdvanceStart", "关机", "shutdown.exe -s -t 0", "%SystemRoot%\System32\shell32.dll", "27", "CommandGroup.Shutdown"},
             New String() {"lvgAdvanceStart", "重新启动", "shutdown.exe -r -t 0", "%SystemRoot%\System32\shell32.dll", "238", "CommandGroup.Restart"},
-            New String() {"lvgAdvanceStart", "注销", "shutdown.exe -l", "%SystemRoot%\System32\shell32.dll", "44", "CommandGroup.LogOff"}
+            New String() {"lvgAdvanceStart", "注销", "shutdown.exe -l", "%SystemRoot%\System32\shell32.dll", "44", "CommandGroup.LogOff"},
+            New String() {"lvgAdvanceStart", "锁定", "rundll32.exe user32.dll,LockWorkStation", "%SystemRoot%\System32\shell32.dll", "47", "CommandGroup.Lock"}
         }
 
         ''' <summary>

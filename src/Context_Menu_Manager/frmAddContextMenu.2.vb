@@ -174,13 +174,13 @@ Partial Public Class frmAddContextMenu
     Private Sub IniRightContextMenu()
         ' A node is checked exactly when its entry key exists now.
         For Each Entry As Object() In GetNormalMenuEntries()
-            CType(Entry(0), DevComponents.AdvTree.Node).Checked = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(CStr(Entry(1))) IsNot Nothing
+            CType(Entry(0), DevComponents.AdvTree.Node).Checked = Registry.ClassesRoot.OpenSubKey(CStr(Entry(1))) IsNot Nothing
         Next
         ' Registry.GetValue gives Nothing for a missing runas command and CStr turns that into "",
         ' so no runas verb selects the default button. A command no row holds leaves the group as it
         ' is.
         For Each Entry As Object() In GetAdminMenuEntries()
-            If CStr(Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\" & CStr(Entry(1)) & "\shell\runas\command", "", "")) = CStr(Entry(2)) Then
+            If CStr(Registry.GetValue("HKEY_CLASSES_ROOT\" & CStr(Entry(1)) & "\shell\runas\command", "", "")) = CStr(Entry(2)) Then
                 CType(Entry(0), RadioButton).Checked = True
             End If
         Next
@@ -193,15 +193,15 @@ Partial Public Class frmAddContextMenu
                 Dim StrKey As String = CStr(Entry(1))
                 If Not Node.Checked Then
                     ' An entry that is not there is skipped without an error.
-                    Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree(StrKey, False)
+                    Registry.ClassesRoot.DeleteSubKeyTree(StrKey, False)
                 ElseIf StrKey.EndsWith("\ShellNew") Then
-                    Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("NullFile", "")
+                    Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("NullFile", "")
                 ElseIf StrKey.Contains("\shellex\") Then
-                    Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("", CStr(Entry(2)))
+                    Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("", CStr(Entry(2)))
                 Else
-                    Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("", Node.Text)
+                    Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("", Node.Text)
                     ' Expandable, so Explorer resolves %ProgramFiles% in a command.
-                    Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(StrKey & "\command").SetValue("", CStr(Entry(2)), Microsoft.Win32.RegistryValueKind.ExpandString)
+                    Registry.ClassesRoot.CreateSubKey(StrKey & "\command").SetValue("", CStr(Entry(2)), RegistryValueKind.ExpandString)
                 End If
             Next
             Return True
@@ -222,10 +222,10 @@ Partial Public Class frmAddContextMenu
                 End If
                 Dim StrKey As String = CStr(Entry(1)) & "\shell\runas"
                 If CStr(Entry(2)) = "" Then
-                    Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree(StrKey, False)
+                    Registry.ClassesRoot.DeleteSubKeyTree(StrKey, False)
                 Else
-                    Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("", rab.Text)
-                    Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(StrKey & "\command").SetValue("", CStr(Entry(2)))
+                    Registry.ClassesRoot.CreateSubKey(StrKey).SetValue("", rab.Text)
+                    Registry.ClassesRoot.CreateSubKey(StrKey & "\command").SetValue("", CStr(Entry(2)))
                 End If
             Next
             Return True

@@ -56,7 +56,7 @@ Public Class frmOpenWithList
                         ' Falls back to the file name when the program has no description.
                         If dispname = "" Then dispname = FileVersionInfo.GetVersionInfo(reglist(3)).FileName
                         reglist(1) = dispname '描述或说明
-                        If rkRoot.OpenSubKey(value).GetValue("NoOpenWith", "") = "" Then
+                        If rkRoot.OpenSubKey(value).GetValue("NoOpenWith") Is Nothing Then
                             reglist(4) = ResString(3) '显示状态
                         Else
                             reglist(4) = ResString(4) '显示状态
