@@ -92,13 +92,21 @@ Public Class AddDialogTests
     End Sub
 
     <Fact>
-    Sub CommandGroupRefusesAnEmptyCaptionAndMovesBetweenPlaces()
+    Sub CommandGroupRefusesAnEmptyCaptionAndChecksPastTheLimitAndMovesBetweenPlaces()
         ClearRegistry()
         Dim dialog As frmAddContextMenu = OpenAddDialog()
         dialog.TabControl1.SelectedTab = dialog.taiCommandGroup
-        dialog.livCommandGroup.Items(0).Checked = True
+        Dim rows As ListViewItem() = dialog.livCommandGroup.Items.Cast(Of ListViewItem).ToArray()
+        rows(0).Checked = True
         Assert.Equal({Language.String(102)}, Save(dialog))
         Assert.Null(Registry.LocalMachine.OpenSubKey(CommandStore))
+
+        ' Entering the list turns the limit on: 14 rows in four groups count 17, a 15th is too many.
+        dialog.livCommandGroup.Focus()
+        Dim texts As List(Of String) = Answering(DialogResult.OK, Sub() Array.ForEach(rows.Take(15).ToArray(), Sub(r) r.Checked = True))
+        Assert.Equal({Language.String(104) & "17" & Language.String(105)}, texts)
+        Assert.Equal(14, dialog.livCommandGroup.CheckedItems.Count)
+        Assert.False(rows(14).Checked)
 
         dialog.txbCaption.Text = "组"
         Save(dialog)
@@ -158,6 +166,23 @@ Public Class AddDialogTests
         Assert.Equal({Language.String(109)}, Save(dialog))
         Assert.Empty(Registry.ClassesRoot.GetSubKeyNames())
         dialog.Close()
+    End Sub
+
+    <Fact>
+    Sub MoreDownloadsLinkStartsW7U()
+        Dim dialog As frmAddContextMenu = OpenAddDialog()
+        Dim onLinkClicked As Reflection.MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.Empty(Answering(DialogResult.OK, Sub() onLinkClicked.Invoke(dialog.llWinUtilities, {New LinkLabelLinkClickedEventArgs(dialog.llWinUtilities.Links(0))})))
+        dialog.Close()
+        ' Mono runs the stand-in as "mono .../External_Modules/Win 7 Utilities/W7U.exe".
+        Dim started As Process = Nothing
+        For attempt As Integer = 1 To 50
+            started = Process.GetProcesses().FirstOrDefault(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("Win 7 Utilities"))
+            If started IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.NotNull(started)
+        started.Kill()
     End Sub
 
     <Fact>
