@@ -174,10 +174,10 @@ Public Class AddDialogTests
         Dim onLinkClicked As Reflection.MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Assert.Empty(Answering(DialogResult.OK, Sub() onLinkClicked.Invoke(dialog.llWinUtilities, {New LinkLabelLinkClickedEventArgs(dialog.llWinUtilities.Links(0))})))
         dialog.Close()
-        ' Mono runs the stand-in as "mono .../External_Modules/Win 7 Utilities/W7U.exe".
+        ' Mono runs the stand-in as "mono <startup path>\External_Modules\...\W7U.exe".
         Dim started As Process = Nothing
         For attempt As Integer = 1 To 50
-            started = Process.GetProcesses().FirstOrDefault(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("Win 7 Utilities"))
+            started = Process.GetProcesses().FirstOrDefault(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("W7U.exe"))
             If started IsNot Nothing Then Exit For
             Threading.Thread.Sleep(100)
         Next
