@@ -11,7 +11,9 @@ Module RegistryListStore
             Try
                 ' A missing key, missing value or non-multi-string value throws and falls through
                 ' to Nothing. The returned list wraps a fixed-size array, so Add and Remove throw.
-                Return ArrayList.Adapter(CType(Registry.CurrentUser.OpenSubKey(savedKeyPath).GetValue(EmbeddedStringTable.ReadString(5524)), String()))
+                Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(savedKeyPath)
+                    Return ArrayList.Adapter(CType(key.GetValue(EmbeddedStringTable.ReadString(5524)), String()))
+                End Using
             Catch ex As Exception
             End Try
             Return Nothing
@@ -22,7 +24,9 @@ Module RegistryListStore
                 ' A Nothing list or any non-String element throws here; the exception is swallowed
                 ' and nothing is written.
                 Dim items As String() = CType(value.ToArray(GetType(String)), String())
-                Registry.CurrentUser.CreateSubKey(savedKeyPath).SetValue(EmbeddedStringTable.ReadString(5524), items, RegistryValueKind.MultiString)
+                Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(savedKeyPath)
+                    key.SetValue(EmbeddedStringTable.ReadString(5524), items, RegistryValueKind.MultiString)
+                End Using
             Catch ex As Exception
             End Try
         End Set

@@ -56,6 +56,7 @@ Namespace AppSettings
                     For Each subKeyName As String In subKeyNames
                         AddItem(listViewGroup, regKey, extensionName & EmbeddedStringTable.ReadString(43988), subKeyName)
                     Next
+                    regKey.Close()
 
                 Catch ex As Exception
                 End Try
@@ -65,6 +66,7 @@ Namespace AppSettings
                     For Each subKeyName As String In subKeyNames
                         AddItem(listViewGroup, regKey, extensionName & EmbeddedStringTable.ReadString(5570) & RegHide & EmbeddedStringTable.ReadString(43988), subKeyName)
                     Next
+                    regKey.Close()
                 Catch ex As Exception
                 End Try
 
@@ -74,6 +76,7 @@ Namespace AppSettings
                     For Each subKeyName As String In subKeyNames
                         AddItem(listViewGroup, regKey, extensionName & EmbeddedStringTable.ReadString(44001), subKeyName)
                     Next
+                    regKey.Close()
                 Catch ex As Exception
                 End Try
                 Try
@@ -82,6 +85,7 @@ Namespace AppSettings
                     For Each subKeyName As String In subKeyNames
                         AddItem(listViewGroup, regKey, extensionName & EmbeddedStringTable.ReadString(44058) & RegHide & EmbeddedStringTable.ReadString(44077), subKeyName)
                     Next
+                    regKey.Close()
                 Catch ex As Exception
                 End Try
 
@@ -123,7 +127,7 @@ Namespace AppSettings
                             itemData(2) = subPath & EmbeddedStringTable.ReadString(5570) & itemName
                             Dim tempString As String = ""
                             Try
-                                tempString = CStr(regKey.OpenSubKey(itemData(0)).GetValue(EmbeddedStringTable.ReadString(19293), ""))
+                                tempString = CStr(regKey.OpenSubKey(itemName).GetValue(EmbeddedStringTable.ReadString(19293), ""))
                             Catch ex As Exception
                             End Try
                             ' If this value is set, the command column holds the value's name
@@ -205,12 +209,12 @@ Namespace AppSettings
 
             End Sub
 
-            Public Sub SetHandlerDisabled(ByVal rootName As String, ByVal keyPath As String, ByVal disabled As Boolean)
+            Public Function SetHandlerDisabled(ByVal rootName As String, ByVal keyPath As String, ByVal disabled As Boolean) As Boolean
                 Try
                     Dim regKey As RegistryKey = Nothing
                     Select Case rootName
                         ' Only rows whose root column equals this text can be toggled. Any other
-                        ' root leaves regKey Nothing, and the exception is swallowed.
+                        ' root leaves regKey Nothing, and the exception returns False.
                         Case EmbeddedStringTable.ReadString(3867)
                             regKey = Registry.ClassesRoot.OpenSubKey(keyPath, True)
                     End Select
@@ -223,9 +227,12 @@ Namespace AppSettings
                         ' of an exception.
                         regKey.DeleteValue(EmbeddedStringTable.ReadString(18048), False)
                     End If
+                    regKey.Close()
+                    Return True
                 Catch ex As Exception
+                    Return False
                 End Try
-            End Sub
+            End Function
 
             Public Sub AddCurrentUserHandlers(ByVal listViewGroup As ListViewGroup)
 

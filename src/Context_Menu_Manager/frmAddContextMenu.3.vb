@@ -56,9 +56,10 @@ Partial Public Class frmAddContextMenu
                 End If
             End With
             Return True
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
-        ' Any exception from the model ends the save here with False and no message, and rows
+        ' Any exception from the model ends the save here with False after its message, and rows
         ' handled before the failure stay as written.
         Return False
     End Function
@@ -152,7 +153,7 @@ Partial Public Class frmAddContextMenu
                     ' The item name becomes a key under HKEY_CLASSES_ROOT, and the default value
                     ' of its command subkey is the command line Explorer runs. CreateSubKey opens
                     ' an existing key, so saving the same name again overwrites its values.
-                    Registry.ClassesRoot.CreateSubKey("*\shell\" & txtItemName.Text & "\command").SetValue("", txtFileName.Text)
+                    Registry.ClassesRoot.CreateSubKey("*\shell\" & txtItemName.Text & "\command").SetValue("", """" & txtFileName.Text & """")
                     If chkShiftNeeded.Checked Then
                         ' An "Extended" value makes Explorer show the entry only when Shift is
                         ' held.
@@ -163,7 +164,7 @@ Partial Public Class frmAddContextMenu
                     End If
                 End If
                 If chkFolder.Checked Then
-                    Registry.ClassesRoot.CreateSubKey("Folder\shell\" & txtItemName.Text & "\command").SetValue("", txtFileName.Text)
+                    Registry.ClassesRoot.CreateSubKey("Folder\shell\" & txtItemName.Text & "\command").SetValue("", """" & txtFileName.Text & """")
                     If chkShiftNeeded.Checked Then
                         Registry.ClassesRoot.CreateSubKey("Folder\shell\" & txtItemName.Text).SetValue("Extended", "")
                     End If
@@ -172,7 +173,7 @@ Partial Public Class frmAddContextMenu
                     End If
                 End If
                 If chkDirectoryBackground.Checked Then
-                    Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & txtItemName.Text & "\command").SetValue("", txtFileName.Text)
+                    Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & txtItemName.Text & "\command").SetValue("", """" & txtFileName.Text & """")
                     If chkShiftNeeded.Checked Then
                         Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & txtItemName.Text).SetValue("Extended", "")
                     End If
@@ -213,10 +214,10 @@ Partial Public Class frmAddContextMenu
             End If
             Return True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
-        ' A failure partway leaves the keys written before it in place, and the caller only sees
-        ' False.
+        ' A failure partway shows its message and leaves the keys written before it in place, and
+        ' the caller sees False.
         Return False
     End Function
 

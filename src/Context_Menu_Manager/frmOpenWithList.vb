@@ -129,11 +129,15 @@ Public Class frmOpenWithList
                 If SetOpenWith(item.Text, False) Then
                     item.SubItems(4).Text = ResString(3)
                     item.ForeColor = SystemColors.WindowText
+                Else
+                    e.NewValue = e.CurrentValue
                 End If
             Else
                 If SetOpenWith(item.Text, True) Then
                     item.SubItems(4).Text = ResString(4)
                     item.ForeColor = SystemColors.ControlDarkDark
+                Else
+                    e.NewValue = e.CurrentValue
                 End If
             End If
         End If
@@ -151,11 +155,12 @@ Public Class frmOpenWithList
 
     Private Function SetOpenWith(ByVal id As String, ByVal value1 As Boolean) As Boolean
         Try
-            ' Needs write access. On any failure this returns False and the row's status text is
-            ' left as it was.
+            ' Needs write access. On any failure this returns False and the row's box and status
+            ' text are left as they were.
             rkRoot = Registry.ClassesRoot.OpenSubKey("Applications\" & id, True)
             ' DeleteValue with False does not throw when the value is already missing.
             If value1 Then rkRoot.SetValue("NoOpenWith", "") Else rkRoot.DeleteValue("NoOpenWith", False)
+            rkRoot.Close()
             Return True
         Catch ex As Exception
             Return False
@@ -165,8 +170,7 @@ Public Class frmOpenWithList
 
     Private Sub btnXDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnXDelete.Click
         If MessageBox.Show(ResString(5), My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
-            DeleteOpenWithSet(livOpenWithList.SelectedItems(0).Text)
-            W7MPCL.ListViewMoveToNext.DeleteMoveToNext(livOpenWithList)
+            If DeleteOpenWithSet(livOpenWithList.SelectedItems(0).Text) Then W7MPCL.ListViewMoveToNext.DeleteMoveToNext(livOpenWithList)
         End If
     End Sub
 

@@ -130,7 +130,7 @@ Public Class AddDialogTests
         Assert.Equal({My.Resources.AddSuccessfully}, Save(dialog))
         For Each place As String In {"*", "Folder", "Directory\Background"}
             Dim verb As RegistryKey = Registry.ClassesRoot.OpenSubKey(place & "\shell\用记事本打开")
-            Assert.Equal("notepad.exe", verb.OpenSubKey("command").GetValue(""))
+            Assert.Equal("""notepad.exe""", verb.OpenSubKey("command").GetValue(""))
             Assert.Equal("", verb.GetValue("Extended"))
             Assert.Equal("notepad.exe", verb.GetValue("Icon"))
         Next
