@@ -206,9 +206,9 @@ Partial Public Class frmAddContextMenu
             Next
             Return True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
-        ' Entries handled before the failure stay as written.
+        ' Entries handled before the failure stay as written, after the failure's message.
         Return False
     End Function
 
@@ -230,7 +230,7 @@ Partial Public Class frmAddContextMenu
             Next
             Return True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Return False
     End Function
