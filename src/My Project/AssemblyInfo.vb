@@ -12,12 +12,3 @@ Imports System.Runtime.InteropServices
 
 ' 如果此项目向 COM 公开，则以下 GUID 是 typelib 的 ID。
 <Assembly: Guid("33F5DF1A-70DC-4A03-A628-28BC9F3D6CC6")> 
-
-Namespace A
-Friend Class AssemblyInfoAttribute
-    Inherits Attribute
-
-    Public Sub New(str As String)
-    End Sub
-End Class
-End Namespace
