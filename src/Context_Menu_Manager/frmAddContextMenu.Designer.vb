@@ -7,7 +7,7 @@ Partial Class frmAddContextMenu
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me._components = New System.ComponentModel.Container
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAddContextMenu))
         Dim ListViewGroup1 As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("程序", System.Windows.Forms.HorizontalAlignment.Left)
         Dim ListViewGroup2 As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("链接", System.Windows.Forms.HorizontalAlignment.Left)
@@ -20,10 +20,10 @@ Partial Class frmAddContextMenu
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.chkExpandAll = New System.Windows.Forms.CheckBox()
         Me.AdvTree1 = New DevComponents.AdvTree.AdvTree()
-        Me.ilAddNormal = New System.Windows.Forms.ImageList(Me._components)
+        Me.ilAddNormal = New System.Windows.Forms.ImageList(Me.components)
         Me.NodeRootFile = New DevComponents.AdvTree.Node()
         Me.NodeFileNotepad = New DevComponents.AdvTree.Node()
-        Me.NodeFileCopyToClipborad = New DevComponents.AdvTree.Node()
+        Me.NodeFileCopyToClipboard = New DevComponents.AdvTree.Node()
         Me.NodeRootFolder = New DevComponents.AdvTree.Node()
         Me.NodeFolderOpenCMDHere = New DevComponents.AdvTree.Node()
         Me.NodeFolderCopyListToClipboard = New DevComponents.AdvTree.Node()
@@ -76,7 +76,7 @@ Partial Class frmAddContextMenu
         Me.NodeDesktopChoosePowerPlan = New DevComponents.AdvTree.Node()
         Me.NodeDesktopDisableScreenSaver = New DevComponents.AdvTree.Node()
         Me.NodeRootComputer = New DevComponents.AdvTree.Node()
-        Me.NodeComputerASP = New DevComponents.AdvTree.Node()
+        Me.NodeComputerAdminTools = New DevComponents.AdvTree.Node()
         Me.NodeComputerDeviceManager = New DevComponents.AdvTree.Node()
         Me.NodeRootSpecifiedFileType = New DevComponents.AdvTree.Node()
         Me.NodeSFTRegDLL = New DevComponents.AdvTree.Node()
@@ -90,7 +90,7 @@ Partial Class frmAddContextMenu
         Me.NodeDotini = New DevComponents.AdvTree.Node()
         Me.NodeConnector1 = New DevComponents.AdvTree.NodeConnector()
         Me.ElementStyle1 = New DevComponents.DotNetBar.ElementStyle()
-        Me.taiAddNormal = New DevComponents.DotNetBar.TabItem(Me._components)
+        Me.taiAddNormal = New DevComponents.DotNetBar.TabItem(Me.components)
         Me.TabControlPanel3 = New DevComponents.DotNetBar.TabControlPanel()
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.Label8 = New System.Windows.Forms.Label()
@@ -118,7 +118,7 @@ Partial Class frmAddContextMenu
         Me.lblName = New System.Windows.Forms.Label()
         Me.lblLocation = New System.Windows.Forms.Label()
         Me.lblIcon = New System.Windows.Forms.Label()
-        Me.taiAddCustom = New DevComponents.DotNetBar.TabItem(Me._components)
+        Me.taiAddCustom = New DevComponents.DotNetBar.TabItem(Me.components)
         Me.TabControlPanel4 = New DevComponents.DotNetBar.TabControlPanel()
         Me.Panel4 = New System.Windows.Forms.Panel()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -131,10 +131,10 @@ Partial Class frmAddContextMenu
         Me.clhIconPath = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.clhIconIndex = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.clhSubCommand = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.ilCommandGroup = New System.Windows.Forms.ImageList(Me._components)
+        Me.ilCommandGroup = New System.Windows.Forms.ImageList(Me.components)
         Me.Label3 = New System.Windows.Forms.Label()
         Me.lblCaption = New System.Windows.Forms.Label()
-        Me.taiCommandGroup = New DevComponents.DotNetBar.TabItem(Me._components)
+        Me.taiCommandGroup = New DevComponents.DotNetBar.TabItem(Me.components)
         Me.TabControlPanel2 = New DevComponents.DotNetBar.TabControlPanel()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -153,7 +153,7 @@ Partial Class frmAddContextMenu
         Me.rabDirectoryTakeOwner = New System.Windows.Forms.RadioButton()
         Me.rabDirectoryDefault = New System.Windows.Forms.RadioButton()
         Me.rabDirectoryAdminCMD = New System.Windows.Forms.RadioButton()
-        Me.taiAddAdmin = New DevComponents.DotNetBar.TabItem(Me._components)
+        Me.taiAddAdmin = New DevComponents.DotNetBar.TabItem(Me.components)
         Me.btnXCancel = New DevComponents.DotNetBar.ButtonX()
         Me.btnXSave = New DevComponents.DotNetBar.ButtonX()
         Me.llWinUtilities = New System.Windows.Forms.LinkLabel()
@@ -287,7 +287,7 @@ Partial Class frmAddContextMenu
         Me.NodeRootFile.Expanded = True
         Me.NodeRootFile.ImageIndex = 0
         Me.NodeRootFile.Name = "NodeRootFile"
-        Me.NodeRootFile.Nodes.AddRange(New DevComponents.AdvTree.Node() {Me.NodeFileNotepad, Me.NodeFileCopyToClipborad, Me.NodeFileAdvancedSecurity})
+        Me.NodeRootFile.Nodes.AddRange(New DevComponents.AdvTree.Node() {Me.NodeFileNotepad, Me.NodeFileCopyToClipboard, Me.NodeFileAdvancedSecurity})
         Me.NodeRootFile.Text = "文件"
         '
         'NodeFileNotepad
@@ -297,12 +297,12 @@ Partial Class frmAddContextMenu
         Me.NodeFileNotepad.Name = "NodeFileNotepad"
         Me.NodeFileNotepad.Text = "使用记事本编辑"
         '
-        'NodeFileCopyToClipborad
+        'NodeFileCopyToClipboard
         '
-        Me.NodeFileCopyToClipborad.CheckBoxVisible = True
-        Me.NodeFileCopyToClipborad.Expanded = True
-        Me.NodeFileCopyToClipborad.Name = "NodeFileCopyToClipborad"
-        Me.NodeFileCopyToClipborad.Text = "复制文件路径到剪贴板"
+        Me.NodeFileCopyToClipboard.CheckBoxVisible = True
+        Me.NodeFileCopyToClipboard.Expanded = True
+        Me.NodeFileCopyToClipboard.Name = "NodeFileCopyToClipboard"
+        Me.NodeFileCopyToClipboard.Text = "复制文件路径到剪贴板"
         '
         'NodeRootFolder
         '
@@ -667,14 +667,14 @@ Partial Class frmAddContextMenu
         Me.NodeRootComputer.Expanded = True
         Me.NodeRootComputer.ImageIndex = 9
         Me.NodeRootComputer.Name = "NodeRootComputer"
-        Me.NodeRootComputer.Nodes.AddRange(New DevComponents.AdvTree.Node() {Me.NodeComputerASP, Me.NodeComputerDeviceManager})
+        Me.NodeRootComputer.Nodes.AddRange(New DevComponents.AdvTree.Node() {Me.NodeComputerAdminTools, Me.NodeComputerDeviceManager})
         Me.NodeRootComputer.Text = "计算机"
         '
-        'NodeComputerASP
+        'NodeComputerAdminTools
         '
-        Me.NodeComputerASP.CheckBoxVisible = True
-        Me.NodeComputerASP.Name = "NodeComputerASP"
-        Me.NodeComputerASP.Text = "打开常用管理程序"
+        Me.NodeComputerAdminTools.CheckBoxVisible = True
+        Me.NodeComputerAdminTools.Name = "NodeComputerAdminTools"
+        Me.NodeComputerAdminTools.Text = "打开常用管理程序"
         '
         'NodeComputerDeviceManager
         '
@@ -809,7 +809,7 @@ Partial Class frmAddContextMenu
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.Label8.Location = New System.Drawing.Point(CommandLimit, 8)
+        Me.Label8.Location = New System.Drawing.Point(17, 8)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(560, 32)
         Me.Label8.TabIndex = 71
@@ -897,7 +897,7 @@ Partial Class frmAddContextMenu
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Location = New System.Drawing.Point(53, 38)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(74, CommandLimit)
+        Me.Label5.Size = New System.Drawing.Size(74, 17)
         Me.Label5.TabIndex = 11
         Me.Label5.Text = "快捷方式名称:"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -908,7 +908,7 @@ Partial Class frmAddContextMenu
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.Location = New System.Drawing.Point(74, 69)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(53, CommandLimit)
+        Me.Label4.Size = New System.Drawing.Size(53, 17)
         Me.Label4.TabIndex = 8
         Me.Label4.Text = "显示名称:"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1080,7 +1080,7 @@ Partial Class frmAddContextMenu
         Me.lblName.BackColor = System.Drawing.Color.Transparent
         Me.lblName.Location = New System.Drawing.Point(49, 66)
         Me.lblName.Name = "lblName"
-        Me.lblName.Size = New System.Drawing.Size(43, CommandLimit)
+        Me.lblName.Size = New System.Drawing.Size(43, 17)
         Me.lblName.TabIndex = 3
         Me.lblName.Text = "名称："
         Me.lblName.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1091,7 +1091,7 @@ Partial Class frmAddContextMenu
         Me.lblLocation.BackColor = System.Drawing.Color.Transparent
         Me.lblLocation.Location = New System.Drawing.Point(35, 29)
         Me.lblLocation.Name = "lblLocation"
-        Me.lblLocation.Size = New System.Drawing.Size(57, CommandLimit)
+        Me.lblLocation.Size = New System.Drawing.Size(57, 17)
         Me.lblLocation.TabIndex = 0
         Me.lblLocation.Text = "位置(L):"
         Me.lblLocation.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1102,7 +1102,7 @@ Partial Class frmAddContextMenu
         Me.lblIcon.BackColor = System.Drawing.Color.Transparent
         Me.lblIcon.Location = New System.Drawing.Point(32, 229)
         Me.lblIcon.Name = "lblIcon"
-        Me.lblIcon.Size = New System.Drawing.Size(94, CommandLimit)
+        Me.lblIcon.Size = New System.Drawing.Size(94, 17)
         Me.lblIcon.TabIndex = 18
         Me.lblIcon.Text = "菜单图标(I):"
         Me.lblIcon.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1247,7 +1247,7 @@ Partial Class frmAddContextMenu
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(276, 160)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(83, CommandLimit)
+        Me.Label3.Size = New System.Drawing.Size(83, 17)
         Me.Label3.TabIndex = 66
         Me.Label3.Text = "图标显示于:"
         '
@@ -1256,7 +1256,7 @@ Partial Class frmAddContextMenu
         Me.lblCaption.AutoSize = True
         Me.lblCaption.Location = New System.Drawing.Point(309, 119)
         Me.lblCaption.Name = "lblCaption"
-        Me.lblCaption.Size = New System.Drawing.Size(53, CommandLimit)
+        Me.lblCaption.Size = New System.Drawing.Size(53, 17)
         Me.lblCaption.TabIndex = 1
         Me.lblCaption.Text = "标题(T):"
         '
@@ -1304,7 +1304,7 @@ Partial Class frmAddContextMenu
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.Label6.Location = New System.Drawing.Point(CommandLimit, 10)
+        Me.Label6.Location = New System.Drawing.Point(17, 10)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(560, 41)
         Me.Label6.TabIndex = 31
@@ -1339,7 +1339,7 @@ Partial Class frmAddContextMenu
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(53, 25)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(0, CommandLimit)
+        Me.Label1.Size = New System.Drawing.Size(0, 17)
         Me.Label1.TabIndex = 4
         '
         'rabDriveTakeOwner
@@ -1395,7 +1395,7 @@ Partial Class frmAddContextMenu
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(53, 25)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(0, CommandLimit)
+        Me.Label2.Size = New System.Drawing.Size(0, 17)
         Me.Label2.TabIndex = 4
         '
         'rabFileTakeOwner
@@ -1519,7 +1519,7 @@ Partial Class frmAddContextMenu
         Me.llWinUtilities.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
         Me.llWinUtilities.Location = New System.Drawing.Point(10, 387)
         Me.llWinUtilities.Name = "llWinUtilities"
-        Me.llWinUtilities.Size = New System.Drawing.Size(107, CommandLimit)
+        Me.llWinUtilities.Size = New System.Drawing.Size(107, 17)
         Me.llWinUtilities.TabIndex = 21
         Me.llWinUtilities.TabStop = True
         Me.llWinUtilities.Text = "查看更多下载"

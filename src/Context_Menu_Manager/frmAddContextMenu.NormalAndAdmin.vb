@@ -63,19 +63,19 @@ Partial Public Class frmAddContextMenu
     End Sub
 
     Private Sub HandleSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXSave.Click
-        Dim boolAlreadyExists As Boolean = False
+        Dim saved As Boolean = False
         If TabControl1.SelectedTab Is taiAddNormal Then
-            boolAlreadyExists = Save1TabPage()
+            saved = SaveNormalMenuEntries()
         ElseIf TabControl1.SelectedTab Is taiAddAdmin Then
-            boolAlreadyExists = Save2TabPage()
+            saved = SaveAdminMenuEntries()
         ElseIf TabControl1.SelectedTab Is taiCommandGroup Then
-            boolAlreadyExists = SaveCommandGroup()
+            saved = SaveCommandGroup()
         ElseIf TabControl1.SelectedTab Is taiAddCustom Then
-            boolAlreadyExists = SaveContextMenuEntries()
+            saved = SaveContextMenuEntries()
         End If
         ' A True result from the save routine shows the success message. If it returns False, or
         ' no listed tab is selected, nothing is shown here.
-        If boolAlreadyExists Then
+        If saved Then
             MessageBox.Show(My.Resources.AddSuccessfully, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
@@ -95,7 +95,7 @@ Partial Public Class frmAddContextMenu
     Private Function GetNormalMenuEntries() As Object()()
         Return New Object()() {
             New Object() {NodeFileNotepad, "*\shell\NotepadEdit", "notepad.exe ""%1"""},
-            New Object() {NodeFileCopyToClipborad, "*\shell\CopyPath", "cmd.exe /c echo|set /p=""%1""|clip"},
+            New Object() {NodeFileCopyToClipboard, "*\shell\CopyPath", "cmd.exe /c echo|set /p=""%1""|clip"},
             New Object() {NodeFileAdvancedSecurity, "*\shell\AdvancedSecurity", "cmd.exe /k icacls ""%1"""},
             New Object() {NodeFolderOpenCMDHere, "Folder\shell\OpenCmdHere", "cmd.exe /s /k pushd ""%V"""},
             New Object() {NodeFolderCopyListToClipboard, "Folder\shell\CopyFileList", "cmd.exe /c dir ""%1"" /b /a-d | clip"},
@@ -142,7 +142,7 @@ Partial Public Class frmAddContextMenu
             New Object() {NodeDesktopWindowsDefender, "DesktopBackground\shell\DefenderScan", """%ProgramFiles%\Windows Defender\MpCmdRun.exe"" -Scan -ScanType 1"},
             New Object() {NodeDesktopChoosePowerPlan, "DesktopBackground\shell\PowerPlan", "control.exe powercfg.cpl"},
             New Object() {NodeDesktopDisableScreenSaver, "DesktopBackground\shell\DisableScreenSaver", "reg.exe add ""HKCU\Control Panel\Desktop"" /v ScreenSaveActive /t REG_SZ /d 0 /f"},
-            New Object() {NodeComputerASP, "CLSID\{20D04FE0-3AEA-1069-A2D8-08002B30309D}\shell\AdminTools", "control.exe admintools"},
+            New Object() {NodeComputerAdminTools, "CLSID\{20D04FE0-3AEA-1069-A2D8-08002B30309D}\shell\AdminTools", "control.exe admintools"},
             New Object() {NodeComputerDeviceManager, "CLSID\{20D04FE0-3AEA-1069-A2D8-08002B30309D}\shell\DeviceManager", "mmc.exe devmgmt.msc"},
             New Object() {NodeSFTRegDLL, "dllfile\shell\Register", "regsvr32.exe ""%1"""},
             New Object() {NodeSFTRegOCX, "ocxfile\shell\Register", "regsvr32.exe ""%1"""},
@@ -186,7 +186,7 @@ Partial Public Class frmAddContextMenu
         Next
     End Sub
 
-    Private Function Save1TabPage() As Boolean
+    Private Function SaveNormalMenuEntries() As Boolean
         Try
             For Each Entry As Object() In GetNormalMenuEntries()
                 Dim Node As DevComponents.AdvTree.Node = CType(Entry(0), DevComponents.AdvTree.Node)
@@ -212,7 +212,7 @@ Partial Public Class frmAddContextMenu
         Return False
     End Function
 
-    Private Function Save2TabPage() As Boolean
+    Private Function SaveAdminMenuEntries() As Boolean
         Try
             For Each Entry As Object() In GetAdminMenuEntries()
                 Dim rab As RadioButton = CType(Entry(0), RadioButton)

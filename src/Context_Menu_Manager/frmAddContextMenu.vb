@@ -7,7 +7,7 @@ Partial Public Class frmAddContextMenu
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer
-    Private _components As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents txbAddSendToCaption As System.Windows.Forms.TextBox
     Friend WithEvents pibAddSentTo As System.Windows.Forms.PictureBox
@@ -23,7 +23,7 @@ Partial Public Class frmAddContextMenu
     Friend WithEvents NodeRootCompressedFolder As DevComponents.AdvTree.Node
     Friend WithEvents NodeCompressedFolderSearch As DevComponents.AdvTree.Node
     Friend WithEvents NodeRootComputer As DevComponents.AdvTree.Node
-    Friend WithEvents NodeComputerASP As DevComponents.AdvTree.Node
+    Friend WithEvents NodeComputerAdminTools As DevComponents.AdvTree.Node
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
@@ -33,7 +33,7 @@ Partial Public Class frmAddContextMenu
     Friend WithEvents btnXCancel As ButtonX
     Friend WithEvents btnXSave As ButtonX
     Friend WithEvents NodeDesktopDisableScreenSaver As DevComponents.AdvTree.Node
-    Friend WithEvents NodeFileCopyToClipborad As DevComponents.AdvTree.Node
+    Friend WithEvents NodeFileCopyToClipboard As DevComponents.AdvTree.Node
     Friend WithEvents llWinUtilities As System.Windows.Forms.LinkLabel
     Friend WithEvents NodeFileAdvancedSecurity As DevComponents.AdvTree.Node
     Friend WithEvents NodeDirectoryAdvancedSecurity As DevComponents.AdvTree.Node
@@ -47,8 +47,8 @@ Partial Public Class frmAddContextMenu
     Private _contextMenuModel As New AppSettings.ShellSetup.ShellRegistration
     Private _checkEventsEnabled As Boolean
     ''' <summary>
-    ''' A Const is fixed when the program is built and cannot change at run time. Changing it means
-    ''' rebuilding.
+    ''' The most commands the custom group may hold; each list group past the first counts as one
+    ''' more.
     ''' </summary>
     Private Const CommandLimit As Integer = 17
 End Class
