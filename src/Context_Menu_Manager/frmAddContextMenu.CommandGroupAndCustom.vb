@@ -26,30 +26,30 @@ Partial Public Class frmAddContextMenu
         End If
         Try
             With _contextMenuModel
-                Dim ItemChecked As Boolean = False
-                For Each Temp As ListViewItem In livCommandGroup.Items
-                    If Temp.Checked() Then
+                Dim anyChecked As Boolean = False
+                For Each row As ListViewItem In livCommandGroup.Items
+                    If row.Checked Then
                         ' SubItems(4) is the key used both to register and to unregister, so a row
                         ' keeps its registry identity whether it is checked or not. SubItems(2)
                         ' and SubItems(3) are joined with a comma into one argument.
                         .RegisterCommand(
-                        Temp.SubItems(4).Text,
-                        Temp.Text,
-                        Temp.SubItems(1).Text,
-                        Temp.SubItems(2).Text & "," & Temp.SubItems(3).Text,
+                        row.SubItems(4).Text,
+                        row.Text,
+                        row.SubItems(1).Text,
+                        row.SubItems(2).Text & "," & row.SubItems(3).Text,
                         False
                         )
 
-                        ItemChecked = True
+                        anyChecked = True
                     Else
                         ' Unchecked rows are unregistered, so after saving the registry matches
                         ' the current check state of every row.
-                        .UnregisterCommand(Temp.SubItems(4).Text)
+                        .UnregisterCommand(row.SubItems(4).Text)
                     End If
                 Next
                 ' The group is written only when at least one row is checked; otherwise it is
                 ' removed.
-                If ItemChecked = True Then
+                If anyChecked Then
                     .RegisterCommandGroup(livCommandGroup, txbCaption.Text, cmbLocation.Text)
                 Else
                     .UnregisterCommandGroup()
@@ -107,10 +107,10 @@ Partial Public Class frmAddContextMenu
         Dim result As Integer = -1
 
 
-        For Each temGroup As ListViewGroup In livCommandGroup.Groups
+        For Each group As ListViewGroup In livCommandGroup.Groups
 
-            For Each temp As ListViewItem In temGroup.Items
-                If temp.Checked() Then
+            For Each item As ListViewItem In group.Items
+                If item.Checked Then
                     result += 1
                     ' Only the first checked item of a group matters, because this counts groups,
                     ' not items.
@@ -185,7 +185,7 @@ Partial Public Class frmAddContextMenu
                 If chkFile.Checked Then
                     ' The web address is opened by passing it to iexplore.exe as its only
                     ' argument.
-                    Registry.ClassesRoot.CreateSubKey("*\shell\" & txtItemName.Text & "\command").SetValue("", "iexplore.exe" & " " & cboURL.Text)
+                    Registry.ClassesRoot.CreateSubKey("*\shell\" & txtItemName.Text & "\command").SetValue("", "iexplore.exe " & cboURL.Text)
                     If chkShiftNeeded.Checked Then
                         Registry.ClassesRoot.CreateSubKey("*\shell\" & txtItemName.Text).SetValue("Extended", "")
                     End If
@@ -194,7 +194,7 @@ Partial Public Class frmAddContextMenu
                     End If
                 End If
                 If chkFolder.Checked Then
-                    Registry.ClassesRoot.CreateSubKey("Folder\shell\" & txtItemName.Text & "\command").SetValue("", "iexplore.exe" & " " & cboURL.Text)
+                    Registry.ClassesRoot.CreateSubKey("Folder\shell\" & txtItemName.Text & "\command").SetValue("", "iexplore.exe " & cboURL.Text)
                     If chkShiftNeeded.Checked Then
                         Registry.ClassesRoot.CreateSubKey("Folder\shell\" & txtItemName.Text).SetValue("Extended", "")
                     End If
@@ -203,7 +203,7 @@ Partial Public Class frmAddContextMenu
                     End If
                 End If
                 If chkDirectoryBackground.Checked Then
-                    Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & txtItemName.Text & "\command").SetValue("", "iexplore.exe" & " " & cboURL.Text)
+                    Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & txtItemName.Text & "\command").SetValue("", "iexplore.exe " & cboURL.Text)
                     If chkShiftNeeded.Checked Then
                         Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & txtItemName.Text).SetValue("Extended", "")
                     End If
@@ -223,7 +223,7 @@ Partial Public Class frmAddContextMenu
 
     Private Sub BrowseForFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles picOpenFile.Click
         Try
-            OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles).ToString
+            OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
             OpenFileDialog1.Filter = "Execute file (*.exe)|*.exe"
             OpenFileDialog1.FileName = ""
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -247,33 +247,33 @@ Partial Public Class frmAddContextMenu
     End Sub
 
     Private Sub PickIcon(ByVal sender As Object, ByVal e As System.EventArgs) Handles picOpenIcon.Click
-        Dim StrPath As String
-        Dim Id As Integer
+        Dim iconFile As String
+        Dim iconIndex As Integer
         Try
-            StrPath = ""
+            iconFile = ""
             If txtIconPath.Text <> "" Then
-                Dim temArr As String() = MyClsIcon.SplitPathIndex(txtIconPath.Text)
-                StrPath = temArr(0)
+                Dim pathAndIndex As String() = MyClsIcon.SplitPathIndex(txtIconPath.Text)
+                iconFile = pathAndIndex(0)
                 ' The icon text is read as a path and an index; a non-numeric index throws and the
                 ' dialog is not shown.
-                Id = CInt(temArr(1))
+                iconIndex = CInt(pathAndIndex(1))
             End If
 
             ' The 500-character capacity is the buffer size handed to the icon dialog for the path
             ' it returns.
-            Dim _Path As StringBuilder = New StringBuilder(StrPath, 500)
+            Dim pathBuffer As StringBuilder = New StringBuilder(iconFile, 500)
 
-            Dim bl As Int32 = W7MPCL.MyClsIcon.PickIconDlg(Me.Handle, _Path, _Path.Capacity, Id)
-            StrPath = _Path.ToString
+            Dim picked As Integer = W7MPCL.MyClsIcon.PickIconDlg(Me.Handle, pathBuffer, pathBuffer.Capacity, iconIndex)
+            iconFile = pathBuffer.ToString
             ' A nonzero result means the user confirmed a choice; otherwise the text is left as it
             ' was.
-            If bl <> 0 Then
+            If picked <> 0 Then
 
                 ' Extracting the icon runs before the text is set, so a file the icon cannot be
                 ' read from leaves the old text in place.
-                Dim ic As System.Drawing.Icon = MyClsIcon.ExtractIconsByDPI(StrPath, Id)
-                txtIconPath.Text = StrPath & "," & Id
-                ic.Dispose()
+                Dim extracted As System.Drawing.Icon = MyClsIcon.ExtractIconsByDPI(iconFile, iconIndex)
+                txtIconPath.Text = iconFile & "," & iconIndex
+                extracted.Dispose()
 
             End If
         Catch ex As Exception
@@ -310,7 +310,7 @@ Partial Public Class frmAddContextMenu
         Try
             ' The shortcut is written as "<SendTo folder>\<caption>.lnk" and points at the chosen
             ' folder.
-            If W7MPCL.Shortcut.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.SendTo).ToString & "\" & txbAddSendToCaption.Text & ".lnk", txbAddSendToFolder.Text, "", "", 0, "", "", Keys.None, ProcessWindowStyle.Normal, False) Then
+            If W7MPCL.Shortcut.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.SendTo) & "\" & txbAddSendToCaption.Text & ".lnk", txbAddSendToFolder.Text, "", "", 0, "", "", Keys.None, ProcessWindowStyle.Normal, False) Then
                 MessageBox.Show(Language.String(110), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
@@ -318,7 +318,7 @@ Partial Public Class frmAddContextMenu
         End Try
     End Sub
 
-    Private Sub OpenStartupFolder(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llWinUtilities.LinkClicked
+    Private Sub StartWinUtilities(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llWinUtilities.LinkClicked
         Try
             Process.Start(Application.StartupPath & "\External_Modules\Win 7 Utilities\W7U.exe")
         Catch ex As Exception
