@@ -1,15 +1,11 @@
 Namespace Context_Menu_Manager
 ''' <summary>
 ''' The program's messages by number, kept in My Project\Resources.resx as String3, String102 and
-''' so on. Language.String and ResString are the same lookup.
+''' so on.
 ''' </summary>
 Module Language
     Public Function [String](ByVal id As Integer) As String
         Return My.Resources.ResourceManager.GetString("String" & id, My.Resources.Culture)
-    End Function
-
-    Public Function ResString(ByVal id As Integer) As String
-        Return [String](id)
     End Function
 End Module
 End Namespace

@@ -17,17 +17,17 @@ Public Class frmOpenWithList
 
         Try
             rkRoot = Registry.ClassesRoot.OpenSubKey("Applications")
-            For Each value As String In rkRoot.GetSubKeyNames()
+            For Each appName As String In rkRoot.GetSubKeyNames()
                 Try
                     ' Application keys with no subkeys and no values are not listed.
-                    If rkRoot.OpenSubKey(value).SubKeyCount > 0 OrElse rkRoot.OpenSubKey(value).GetValueNames.Length > 0 Then
-                        reglist(0) = value 'rkRoot的子项的值
+                    If rkRoot.OpenSubKey(appName).SubKeyCount > 0 OrElse rkRoot.OpenSubKey(appName).GetValueNames.Length > 0 Then
+                        reglist(0) = appName 'rkRoot的子项的值
                         Dim dispname As String
                         Try
                             ' The verb is the first of open, edit and play that exists. If none
                             ' exists, rkShell is Nothing, the next read throws, and the inner
                             ' Catch skips this entry.
-                            rkShell = rkRoot.OpenSubKey(value & "\shell\open") 'open项
+                            rkShell = rkRoot.OpenSubKey(appName & "\shell\open") 'open项
                         Catch ex As Exception
 
                         End Try
@@ -35,7 +35,7 @@ Public Class frmOpenWithList
                             reglist(2) = "open"
                         Else
                             Try
-                                rkShell = rkRoot.OpenSubKey(value & "\shell\edit")  'edit项
+                                rkShell = rkRoot.OpenSubKey(appName & "\shell\edit")  'edit项
                             Catch ex As Exception
 
                             End Try
@@ -43,7 +43,7 @@ Public Class frmOpenWithList
                                 reglist(2) = "edit"
                             Else
                                 Try
-                                    rkShell = rkRoot.OpenSubKey(value & "\shell\play")  'play项
+                                    rkShell = rkRoot.OpenSubKey(appName & "\shell\play")  'play项
                                 Catch ex As Exception
 
                                 End Try
@@ -56,23 +56,23 @@ Public Class frmOpenWithList
                         ' Falls back to the file name when the program has no description.
                         If dispname = "" Then dispname = FileVersionInfo.GetVersionInfo(reglist(3)).FileName
                         reglist(1) = dispname '描述或说明
-                        If rkRoot.OpenSubKey(value).GetValue("NoOpenWith") Is Nothing Then
-                            reglist(4) = ResString(3) '显示状态
+                        If rkRoot.OpenSubKey(appName).GetValue("NoOpenWith") Is Nothing Then
+                            reglist(4) = Language.String(3) '显示状态
                         Else
-                            reglist(4) = ResString(4) '显示状态
+                            reglist(4) = Language.String(4) '显示状态
                         End If
                         If reglist(3) <> "" Then
-                            Dim Icon_path As String = ""
+                            Dim iconPath As String = ""
                             Try
-                                Icon_path = rkRoot.OpenSubKey(value & "\DefaultIcon").GetValue("", "")
+                                iconPath = rkRoot.OpenSubKey(appName & "\DefaultIcon").GetValue("", "")
                             Catch ex As Exception
                             End Try
                             Dim icon As Drawing.Icon = Nothing
                             Try
                                 ' A DefaultIcon value takes precedence over the program's own
                                 ' icon.
-                                If Icon_path <> "" Then
-                                    icon = W7MPCL.MyClsIcon.ExtractIconsByDPI(W7MPCL.MyClsIcon.SplitPathIndex(Icon_path)(0), W7MPCL.MyClsIcon.SplitPathIndex(Icon_path)(1))
+                                If iconPath <> "" Then
+                                    icon = W7MPCL.MyClsIcon.ExtractIconsByDPI(W7MPCL.MyClsIcon.SplitPathIndex(iconPath)(0), W7MPCL.MyClsIcon.SplitPathIndex(iconPath)(1))
                                 Else : icon = W7MPCL.MyClsIcon.GetDefaultIconByDPI(reglist(3), "")
                                 End If
 
@@ -80,7 +80,7 @@ Public Class frmOpenWithList
                             End Try
                             If Not icon Is Nothing Then
                                 item = New ListViewItem(reglist)
-                                If reglist(4) = ResString(4) Then
+                                If reglist(4) = Language.String(4) Then
                                     item.Checked = True
                                     item.ForeColor = SystemColors.ControlDarkDark
                                 End If
@@ -127,14 +127,14 @@ Public Class frmOpenWithList
             item = livOpenWithList.Items(e.Index)
             If item.Checked Then
                 If SetOpenWith(item.Text, False) Then
-                    item.SubItems(4).Text = ResString(3)
+                    item.SubItems(4).Text = Language.String(3)
                     item.ForeColor = SystemColors.WindowText
                 Else
                     e.NewValue = e.CurrentValue
                 End If
             Else
                 If SetOpenWith(item.Text, True) Then
-                    item.SubItems(4).Text = ResString(4)
+                    item.SubItems(4).Text = Language.String(4)
                     item.ForeColor = SystemColors.ControlDarkDark
                 Else
                     e.NewValue = e.CurrentValue
@@ -153,13 +153,13 @@ Public Class frmOpenWithList
         End If
     End Sub
 
-    Private Function SetOpenWith(ByVal id As String, ByVal value1 As Boolean) As Boolean
+    Private Function SetOpenWith(ByVal id As String, ByVal hidden As Boolean) As Boolean
         Try
             ' Needs write access. On any failure this returns False and the row's box and status
             ' text are left as they were.
             rkRoot = Registry.ClassesRoot.OpenSubKey("Applications\" & id, True)
             ' DeleteValue with False does not throw when the value is already missing.
-            If value1 Then rkRoot.SetValue("NoOpenWith", "") Else rkRoot.DeleteValue("NoOpenWith", False)
+            If hidden Then rkRoot.SetValue("NoOpenWith", "") Else rkRoot.DeleteValue("NoOpenWith", False)
             rkRoot.Close()
             Return True
         Catch ex As Exception
@@ -169,7 +169,7 @@ Public Class frmOpenWithList
     End Function
 
     Private Sub btnXDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnXDelete.Click
-        If MessageBox.Show(ResString(5), My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show(Language.String(5), My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
             If DeleteOpenWithSet(livOpenWithList.SelectedItems(0).Text) Then W7MPCL.ListViewMoveToNext.DeleteMoveToNext(livOpenWithList)
         End If
     End Sub

@@ -18,14 +18,14 @@ Public Class OpenWithListTests
         Using list As New frmOpenWithList
             list.Show()
             Dim row As ListViewItem = list.livOpenWithList.Items.Cast(Of ListViewItem).Single()
-            Assert.Equal({"present.exe", "右键菜单管理", "open", program, ResString(3)}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
+            Assert.Equal({"present.exe", "右键菜单管理", "open", program, Language.String(3)}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
 
             row.Checked = True
             Assert.Equal("", Registry.ClassesRoot.OpenSubKey("Applications\present.exe").GetValue("NoOpenWith"))
-            Assert.Equal(ResString(4), row.SubItems(4).Text)
+            Assert.Equal(Language.String(4), row.SubItems(4).Text)
             row.Checked = False
             Assert.Null(Registry.ClassesRoot.OpenSubKey("Applications\present.exe").GetValue("NoOpenWith"))
-            Assert.Equal(ResString(3), row.SubItems(4).Text)
+            Assert.Equal(Language.String(3), row.SubItems(4).Text)
         End Using
     End Sub
 
@@ -40,7 +40,7 @@ Public Class OpenWithListTests
             Dim rows As ListViewItem() = list.livOpenWithList.Items.Cast(Of ListViewItem).OrderBy(Function(r) r.Text).ToArray()
             Assert.Equal({False, True}, rows.Select(Function(r) r.Checked))
             rows(0).Selected = True
-            Assert.Equal({ResString(5)}, Answering(DialogResult.No, Sub() list.btnXDelete.PerformClick()))
+            Assert.Equal({Language.String(5)}, Answering(DialogResult.No, Sub() list.btnXDelete.PerformClick()))
             Assert.NotNull(Registry.ClassesRoot.OpenSubKey("Applications\a.exe"))
             Answering(DialogResult.Yes, Sub() list.btnXDelete.PerformClick())
             Assert.Null(Registry.ClassesRoot.OpenSubKey("Applications\a.exe"))
