@@ -5,7 +5,7 @@ Module RegistryListStore
     ''' The title must contain a "-", or indexing the split's second part throws while the module
     ''' initializes, and every later use of this module fails.
     ''' </summary>
-    Dim savedKeyPath As String = EmbeddedStringTable.ReadString(5551) & Trim(My.Application.Info.CompanyName) & EmbeddedStringTable.ReadString(5570) & Trim(My.Application.Info.Title.ToString.Split("-"c)(0)) & EmbeddedStringTable.ReadString(5570) & Trim(My.Application.Info.Title.ToString.Split("-"c)(1))
+    Dim savedKeyPath As String = EmbeddedStringTable.ReadString(5551) & Trim(My.Application.Info.CompanyName) & EmbeddedStringTable.ReadString(5570) & Trim(My.Application.Info.Title.Split("-"c)(0)) & EmbeddedStringTable.ReadString(5570) & Trim(My.Application.Info.Title.Split("-"c)(1))
     Public Property SavedItems() As ArrayList
         Get
             Try

@@ -17,8 +17,8 @@ Namespace AppSettings
 
         Public Function IsProtectedPath(ByVal regKeyPath As String) As Boolean
             ' The test is a case-insensitive substring match anywhere in the path.
-            If regKeyPath.ToLower.ToLower.Contains("cmdopenwithlist".ToLower) _
-            OrElse regKeyPath.ToLower.Contains("cmdopencontaining".ToLower) Then
+            If regKeyPath.ToLower.Contains("cmdopenwithlist") _
+            OrElse regKeyPath.ToLower.Contains("cmdopencontaining") Then
                 Return True
             Else
                 Return False
@@ -442,11 +442,11 @@ Namespace AppSettings
 
             Public Sub AddSendToItems(ByVal listViewGroup As ListViewGroup)
 
-                Dim dirPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.SendTo).ToString()
+                Dim dirPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.SendTo)
 
                 Try
-                    Dim subKeyNames() As String = Directory.GetFiles(dirPath)
-                    For Each fullname As String In subKeyNames
+                    Dim fileNames() As String = Directory.GetFiles(dirPath)
+                    For Each fullname As String In fileNames
                         AddItemFromSendTo(listViewGroup, fullname)
                     Next
                 Catch ex As Exception
@@ -460,8 +460,8 @@ Namespace AppSettings
 
                     ' A missing hidden folder makes GetFiles throw, which the catch turns into no
                     ' rows.
-                    Dim subKeyNames() As String = Directory.GetFiles(dirPath)
-                    For Each fullname As String In subKeyNames
+                    Dim fileNames() As String = Directory.GetFiles(dirPath)
+                    For Each fullname As String In fileNames
                         AddItemFromSendTo(listViewGroup, fullname)
                     Next
                 Catch ex As Exception
@@ -492,7 +492,7 @@ Namespace AppSettings
                             itemData(5) = sa.Path
                             icon = sa.SmallIcon
                         Else
-                            Dim classID As String = CStr(GetSendToClassID(extension))
+                            Dim classID As String = GetSendToClassID(extension)
                             If classID <> "" Then
                                 itemData(0) = GetClassInfoFromClassID.GetClassName(classID)
                                 itemData(5) = GetClassInfoFromClassID.GetFilePath(classID)
@@ -528,7 +528,7 @@ Namespace AppSettings
             ''' <summary>
             ''' This returns an empty string when the extension key is missing.
             ''' </summary>
-            Private Function GetSendToClassID(ByVal extension As String) As Object
+            Private Function GetSendToClassID(ByVal extension As String) As String
                 Try
                     Return Registry.ClassesRoot.OpenSubKey(extension).GetValue("", "").ToString.Replace(EmbeddedStringTable.ReadString(18458), "")
                 Catch ex As Exception
@@ -617,30 +617,30 @@ Namespace AppSettings
 
                             ' After a restore, this finds the hidden container that held the
                             ' entry, so it can be removed once it is empty.
-                            Dim dictory As String = ""
+                            Dim containerPath As String = ""
                             If keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(3852)) Then
-                                dictory = (Regex.Split(keyPath, EmbeddedStringTable.ReadString(44517)))(0) & EmbeddedStringTable.ReadString(44517)
+                                containerPath = (Regex.Split(keyPath, EmbeddedStringTable.ReadString(44517)))(0) & EmbeddedStringTable.ReadString(44517)
                             ElseIf keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(44528)) Then
-                                dictory = (Regex.Split(keyPath, EmbeddedStringTable.ReadString(44571)))(0) & EmbeddedStringTable.ReadString(44571)
+                                containerPath = (Regex.Split(keyPath, EmbeddedStringTable.ReadString(44571)))(0) & EmbeddedStringTable.ReadString(44571)
                             ElseIf keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(44610)) Then
-                                dictory = (Regex.Split(keyPath, RegHide))(0) & RegHide
+                                containerPath = (Regex.Split(keyPath, RegHide))(0) & RegHide
                             ElseIf keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(44629)) Then
-                                dictory = keyPath.Replace(EmbeddedStringTable.ReadString(32409), "")
+                                containerPath = keyPath.Replace(EmbeddedStringTable.ReadString(32409), "")
                             ElseIf keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(44648)) Then
-                                dictory = Regex.Split(keyPath, EmbeddedStringTable.ReadString(44442))(0) & EmbeddedStringTable.ReadString(44442)
+                                containerPath = Regex.Split(keyPath, EmbeddedStringTable.ReadString(44442))(0) & EmbeddedStringTable.ReadString(44442)
                             End If
 
                             ' A path containing this text is treated as a folder. Anything else is
                             ' treated as a registry key under regKey.
-                            If Not dictory.ToLower().Contains(EmbeddedStringTable.ReadString(44663)) Then
-                                If regKey.OpenSubKey(dictory).GetSubKeyNames().Length = 0 Then
+                            If Not containerPath.ToLower().Contains(EmbeddedStringTable.ReadString(44663)) Then
+                                If regKey.OpenSubKey(containerPath).GetSubKeyNames().Length = 0 Then
                                     ' The whole subtree up to and including the RegHide segment is
                                     ' deleted, but only when it has no subkeys left.
-                                    regKey.DeleteSubKeyTree((Regex.Split(dictory, RegHide))(0) & RegHide)
+                                    regKey.DeleteSubKeyTree((Regex.Split(containerPath, RegHide))(0) & RegHide)
                                 End If
                             Else
-                                If Directory.GetFiles(dictory).Length = 0 Then
-                                    System.IO.Directory.Delete(Regex.Split(dictory, RegHide)(0) & RegHide, True)
+                                If Directory.GetFiles(containerPath).Length = 0 Then
+                                    System.IO.Directory.Delete(Regex.Split(containerPath, RegHide)(0) & RegHide, True)
                                 End If
                             End If
 
@@ -655,7 +655,7 @@ Namespace AppSettings
                     If Not keyPath.Contains(RegHide) Then
 
                         Try
-                            Dim btnPath As String
+                            Dim parentPath As String
 
                             If regKey IsNot Nothing Then
                                 ' Protected keys get their parent key's permission changed before
@@ -663,16 +663,15 @@ Namespace AppSettings
                                 If IsProtectedPath(keyPath) = True Then
                                     ' Regex.Split keeps the text before the first match. Its last
                                     ' character is dropped before it is passed on.
-                                    btnPath = Regex.Split(keyPath, EmbeddedStringTable.ReadString(44517))(0)
-                                    RegistryPermission.ChangeRegistrKeyPermission(regKey, btnPath.Remove(btnPath.Length - 1, 1), False)
+                                    parentPath = Regex.Split(keyPath, EmbeddedStringTable.ReadString(44517))(0)
+                                    RegistryPermission.ChangeRegistrKeyPermission(regKey, parentPath.Remove(parentPath.Length - 1, 1), False)
                                 End If
                                 Return RegistryKeyRename.RenameSubKey(regKey, keyPath, BuildTargetPath(disabled, regKey, keyPath))
                             Else
                                 ' The hidden folder is created on the first disable. File.Move
                                 ' throws if the target already exists, and that returns False.
                                 Dim dir As String = System.IO.Path.GetDirectoryName(BuildTargetPath(disabled, regKey, keyPath))
-                                If System.IO.Directory.Exists(dir) Then
-                                Else
+                                If Not System.IO.Directory.Exists(dir) Then
                                     System.IO.Directory.CreateDirectory(dir)
                                 End If
                                 System.IO.File.Move(keyPath, BuildTargetPath(disabled, regKey, keyPath))
@@ -711,8 +710,7 @@ Namespace AppSettings
                         ElseIf keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(44629)) Then
                             Return Regex.Split(keyPath, EmbeddedStringTable.ReadString(44708))(0) & RegHide & EmbeddedStringTable.ReadString(32409)
                         ElseIf keyPath.ToLower().Contains(EmbeddedStringTable.ReadString(44648)) Then
-                            Dim newSubKey As String = Regex.Split(keyPath, EmbeddedStringTable.ReadString(44442))(0) & RegHide & EmbeddedStringTable.ReadString(44455) & Regex.Split(keyPath, EmbeddedStringTable.ReadString(44442))(1)
-                            Return newSubKey
+                            Return Regex.Split(keyPath, EmbeddedStringTable.ReadString(44442))(0) & RegHide & EmbeddedStringTable.ReadString(44455) & Regex.Split(keyPath, EmbeddedStringTable.ReadString(44442))(1)
                         End If
                     End If
                 Catch ex As Exception
@@ -721,12 +719,12 @@ Namespace AppSettings
                 ' rename or move targets its own location.
                 Return keyPath
             End Function
-            Public Function GetItemStatus(ByVal keyPath As String, ByVal progamFilePath As String, Optional ByVal command As String = "") As String
+            Public Function GetItemStatus(ByVal keyPath As String, ByVal programFilePath As String, Optional ByVal command As String = "") As String
                 ' Disabled is checked first, so a hidden entry is never reported as valid or
                 ' missing. A folder counts as an existing target.
                 If keyPath.Contains(RegHide) Then
                     Return ItemKind.Disabled.ToString()
-                ElseIf Not progamFilePath = "" AndAlso (System.IO.File.Exists(progamFilePath) OrElse System.IO.Directory.Exists(progamFilePath)) Then
+                ElseIf Not programFilePath = "" AndAlso (System.IO.File.Exists(programFilePath) OrElse System.IO.Directory.Exists(programFilePath)) Then
                     Return ItemKind.Valid.ToString()
                 ElseIf command = EmbeddedStringTable.ReadString(44725) OrElse command = EmbeddedStringTable.ReadString(19293) Then
                     Return ItemKind.Valid.ToString()
@@ -752,11 +750,9 @@ Namespace AppSettings
 
             Private Function GetFileInfo_Description(ByVal exefileName As String) As String
                 Try
-                    Dim v_exefileName As String = exefileName
                     ' A missing or empty path makes GetVersionInfo throw, which is reported as an
                     ' empty string.
-                    Dim v_info As FileVersionInfo = FileVersionInfo.GetVersionInfo(v_exefileName)
-                    Return v_info.FileDescription
+                    Return FileVersionInfo.GetVersionInfo(exefileName).FileDescription
                 Catch ex As Exception
                 End Try
                 Return ""
@@ -764,9 +760,7 @@ Namespace AppSettings
 
             Private Function GetFileInfo_CompanyName(ByVal exefileName As String) As String
                 Try
-                    Dim v_exefileName As String = exefileName
-                    Dim v_info As FileVersionInfo = FileVersionInfo.GetVersionInfo(v_exefileName)
-                    Return v_info.CompanyName
+                    Return FileVersionInfo.GetVersionInfo(exefileName).CompanyName
                 Catch ex As Exception
                 End Try
                 Return ""
